@@ -8,7 +8,8 @@ Public Class MyText
         first.Text = Text1
         second.Text = Text2
         If ByLine = True Then
-            For i = 0 To first.Lines.Length - 2
+            ' A text that ends with a line break has an empty last line, which is not mixed.
+            For i = 0 To first.Lines.Length - If(first.Text.EndsWith(vbLf), 2, 1)
                 result += first.Lines.GetValue(i) & Mixstr & second.Lines.GetValue(i) & vbCr
             Next i
         Else
@@ -111,8 +112,9 @@ Public Class MyText
             source.Text = buffer.Text
             frm.Refresh()
             last = source.Lines.Length - 1
-            ' Maximum is the last index, and the guarded increments keep Value within it.
-            progress.Maximum = last
+            ' Maximum is the last index (0 for an empty text), and the guarded increments keep
+            ' Value within it.
+            progress.Maximum = Math.Max(last, 0)
             items.Items.Clear()
             ' items mirrors source line for line, so each index in duplicate matches an index in
             ' items.

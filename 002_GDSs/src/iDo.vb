@@ -23,7 +23,6 @@ Public Class iDo
     End Function
 
     Public Shared Sub MoveIt(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' Once the target is reached the timer keeps ticking, but MoveIt changes nothing.
         If MoveLeft <> MoveIs.Left Then
             If MoveLeft < MoveIs.Left Then
                 MoveIs.Left -= 1
@@ -38,6 +37,8 @@ Public Class iDo
                 MoveIs.Top += 1
             End If
         End If
+        ' Once the target is reached, the timer that ticked is stopped and released.
+        If MoveLeft = MoveIs.Left AndAlso MoveTop = MoveIs.Top Then CType(sender, Timer).Dispose()
     End Sub
 End Class
 

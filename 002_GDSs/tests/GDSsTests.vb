@@ -70,6 +70,7 @@ Public Class MyTextTests
     <Fact>
     Public Sub TextMixJoinsByLineAndByBlock()
         Assert.Equal("a-1" & vbCr & "b-2" & vbCr, MyText.TextMix("a" & vbLf & "b" & vbLf, "1" & vbLf & "2" & vbLf, "-", True))
+        Assert.Equal("a-1" & vbCr & "b-2" & vbCr, MyText.TextMix("a" & vbLf & "b", "1" & vbLf & "2", "-", True))
         Assert.Equal("a" & vbCr & "-" & vbCr & "b", MyText.TextMix("a", "b", "-", False))
     End Sub
 
@@ -82,6 +83,7 @@ Public Class MyTextTests
     <Fact>
     Public Sub PurifyKeepsFirstOccurrences()
         Assert.Equal("a" & vbCr & "b" & vbCr & "c" & vbCr, MyText.Purify("a" & vbLf & "b" & vbLf & "a" & vbLf & "c", 1))
+        Assert.Equal("", MyText.Purify("", 1))
     End Sub
 End Class
 
@@ -107,6 +109,10 @@ Public Class iDoTests
             Pump(20)
         Loop
         Assert.Equal(New Point(30, 10), b.Location)
+        'Once there the timer stops, so a later move of the control stands
+        b.Location = New Point(0, 0)
+        Pump(200)
+        Assert.Equal(New Point(0, 0), b.Location)
         frm.Dispose()
     End Sub
 
