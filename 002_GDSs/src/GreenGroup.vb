@@ -68,6 +68,9 @@ Vamoose:
             ' gives targetdir\pack.gds.ungroup.log.
             log.SaveFile(targetdir & "\" & file.Remove(0, file.LastIndexOf("\") + 1) & ".ungroup.log", RichTextBoxStreamType.PlainText)
         End If
+        ' Disposing the two hidden boxes also takes them off the caller's form.
+        temp.Dispose()
+        log.Dispose()
         Return Nothing
     End Function
 

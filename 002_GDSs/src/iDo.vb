@@ -50,6 +50,7 @@ Public Class iDraw
     Public Shared Function Eraser(ByVal EraseWhat As Control, ByVal EraseWith As Color)
         Dim g As Graphics = EraseWhat.CreateGraphics()
         g.Clear(EraseWith)
+        g.Dispose()
         Return Nothing
     End Function
 
@@ -69,6 +70,7 @@ Public Class iDraw
             End If
             Dim sb As New SolidBrush(UseColor)
             g.DrawString(UseText, UseFont, sb, loc)
+            sb.Dispose()
             g.Dispose()
             Return Nothing
         End Function
@@ -87,6 +89,7 @@ Public Class iDraw
             ' position. Past that span, LinearGradientBrush repeats its colours by default.
             Dim lgb As New Drawing2D.LinearGradientBrush(vLoc, hLoc, TextColor, GradientColor)
             g.DrawString(UseText, UseFont, lgb, loc)
+            lgb.Dispose()
             g.Dispose()
             Return Nothing
         End Function
@@ -107,6 +110,8 @@ Public Class iDraw
                 g.DrawString(UseText, UseFont, sbBevel, CSng(LocX) - j, CSng(LocY) + j)
             Next
             g.DrawString(UseText, UseFont, sb, LocX, LocY)
+            sbBevel.Dispose()
+            sb.Dispose()
             g.Dispose()
             Return Nothing
         End Function
@@ -120,6 +125,7 @@ Public Class iDraw
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.SystemDefault
             End If
             g.DrawString(useText, UseFont, hStyle, LocX, LocY)
+            hStyle.Dispose()
             g.Dispose()
             Return Nothing
         End Function
@@ -136,6 +142,8 @@ Public Class iDraw
             ' The shadow is drawn first, offset down and right, so the main text covers it.
             g.DrawString(UseText, UseFont, sbShadow, CSng(LocX) + EffectLevel, CSng(LocY) + EffectLevel)
             g.DrawString(UseText, UseFont, sb, LocX, LocY)
+            sbShadow.Dispose()
+            sb.Dispose()
             g.Dispose()
             Return Nothing
         End Function
@@ -155,6 +163,8 @@ Public Class iDraw
             tempMatrix.Shear(EffectLevel, 0)
             g.Transform = tempMatrix
             g.DrawString(UseText, UseFont, sb, 0.0F, 0.0F)
+            tempMatrix.Dispose()
+            sb.Dispose()
             g.Dispose()
             Return Nothing
         End Function
@@ -184,6 +194,9 @@ Public Class iDraw
             ' stands on the same baseline.
             g.Restore(gs)
             g.DrawString(UseText, UseFont, sb, 0, -ascent)
+            sbReflection.Dispose()
+            sb.Dispose()
+            g.Dispose()
             Return Nothing
         End Function
     End Class
