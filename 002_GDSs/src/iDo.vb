@@ -13,12 +13,12 @@ Public Class iDo
         MoveAt = MoveIn
         MoveLeft = MoveX
         MoveTop = MoveY
-        Dim self As New Timer
+        Dim stepTimer As New Timer
         ' Each tick moves at most one pixel per axis. Going from (0,0) to (30,10) takes 30 ticks:
         ' the path is diagonal for the first 10, then horizontal.
-        self.Interval = 1
-        self.Enabled = True
-        AddHandler self.Tick, AddressOf MoveIt
+        stepTimer.Interval = 1
+        stepTimer.Enabled = True
+        AddHandler stepTimer.Tick, AddressOf MoveIt
         Return Nothing
     End Function
 
