@@ -61,8 +61,7 @@ Public Class iDraw
     Public Class NiceText
         Public Shared Function Normal(ByVal DrawIn As Control, ByVal UseAA As Boolean, ByVal UseFont As Font, ByVal UseColor As Color, ByVal UseText As String, ByVal LocX As Integer, ByVal LocY As Integer)
             Dim g As Graphics = DrawIn.CreateGraphics()
-            Dim sizeF As New SizeF(g.MeasureString(UseText, UseFont))
-            Dim loc As New PointF(CSng(LocX), CSng(LocY))
+            Dim loc As New PointF(LocX, LocY)
             If UseAA = True Then
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
             Else
@@ -83,11 +82,11 @@ Public Class iDraw
             Else
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.SystemDefault
             End If
-            Dim vLoc As New PointF(0, 0)
-            Dim hLoc As New PointF(GraLocX, GraLocY)
+            Dim gradientStart As New PointF(0, 0)
+            Dim gradientEnd As New PointF(GraLocX, GraLocY)
             ' The gradient runs from the control's origin to (GraLocX, GraLocY), not from the text
             ' position. Past that span, LinearGradientBrush repeats its colours by default.
-            Dim lgb As New Drawing2D.LinearGradientBrush(vLoc, hLoc, TextColor, GradientColor)
+            Dim lgb As New Drawing2D.LinearGradientBrush(gradientStart, gradientEnd, TextColor, GradientColor)
             g.DrawString(UseText, UseFont, lgb, loc)
             lgb.Dispose()
             g.Dispose()
@@ -107,7 +106,7 @@ Public Class iDraw
             ' on top. EffectLevel 3 gives offsets 3, 2, 1 and 0. A negative level draws only the
             ' main text.
             For j As Integer = EffectLevel To 0 Step -1
-                g.DrawString(UseText, UseFont, sbBevel, CSng(LocX) - j, CSng(LocY) + j)
+                g.DrawString(UseText, UseFont, sbBevel, LocX - j, LocY + j)
             Next
             g.DrawString(UseText, UseFont, sb, LocX, LocY)
             sbBevel.Dispose()
@@ -118,14 +117,14 @@ Public Class iDraw
 
         Public Shared Function HatchBrush(ByVal DrawIn As Control, ByVal UseAA As Boolean, ByVal UseFont As Font, ByVal UseColor1 As Color, ByVal UseColor2 As Color, ByVal useText As String, ByVal LocX As Integer, ByVal LocY As Integer, ByVal UseHatch As Drawing2D.HatchStyle)
             Dim g As Graphics = DrawIn.CreateGraphics()
-            Dim hStyle As New Drawing2D.HatchBrush(UseHatch, UseColor1, UseColor2)
+            Dim brush As New Drawing2D.HatchBrush(UseHatch, UseColor1, UseColor2)
             If UseAA = True Then
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
             Else
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.SystemDefault
             End If
-            g.DrawString(useText, UseFont, hStyle, LocX, LocY)
-            hStyle.Dispose()
+            g.DrawString(useText, UseFont, brush, LocX, LocY)
+            brush.Dispose()
             g.Dispose()
             Return Nothing
         End Function
@@ -140,7 +139,7 @@ Public Class iDraw
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.SystemDefault
             End If
             ' The shadow is drawn first, offset down and right, so the main text covers it.
-            g.DrawString(UseText, UseFont, sbShadow, CSng(LocX) + EffectLevel, CSng(LocY) + EffectLevel)
+            g.DrawString(UseText, UseFont, sbShadow, LocX + EffectLevel, LocY + EffectLevel)
             g.DrawString(UseText, UseFont, sb, LocX, LocY)
             sbShadow.Dispose()
             sb.Dispose()
