@@ -1,8 +1,7 @@
 Public Class GreenGroup
     'Split a grouped file back into its files
     Public Shared Function Ungroup(ByVal file As String, ByVal targetdir As String, ByVal password As String, ByVal SaveLog As Boolean, ByVal I As Form)
-        Dim b(1) As Byte
-        Dim file1 As String
+        Dim b() As Byte
         Dim log As New RichTextBox
         Dim list As New RichTextBox
         Dim names As New RichTextBox
@@ -32,8 +31,7 @@ Public Class GreenGroup
             log.Text &= "Reading binary file: '" & file & vbCr
             log.Text &= "Done. " & vbCr & vbCr
             b = My.Computer.FileSystem.ReadAllBytes(file)
-            file1 = System.Text.Encoding.Unicode.GetString(b)
-            list.Text = file1
+            list.Text = System.Text.Encoding.Unicode.GetString(b)
 
             log.Text &= "Decrypting file..." & vbCr
             names.Text = Xxcrypt.Decrypting(list.Lines.GetValue(0), password)
@@ -46,9 +44,9 @@ Public Class GreenGroup
         log.Text &= "Extracting files..." & vbCr
         Try
             Dim n As Integer
-            For n = 1 To CInt(names.Lines.Length - 1)
+            For n = 1 To names.Lines.Length - 1
                 temp.Text = Xxcrypt.Decrypting(list.Lines.GetValue(n), password)
-                Dim outPath As String = ResolveEntryPath(targetdir, CStr(names.Lines.GetValue(n - 1)))
+                Dim outPath As String = ResolveEntryPath(targetdir, names.Lines.GetValue(n - 1))
                 ' A name that resolves outside targetdir is logged and never written.
                 If outPath Is Nothing Then
                     log.Text += "File '" & names.Lines.GetValue(n - 1) & "' skipped: outside the output directory." & vbCr
