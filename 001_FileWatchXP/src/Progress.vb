@@ -5,10 +5,10 @@ Public Class Progress
 
         Me.Cursor = Cursors.WaitCursor
 
-        Dim temp As String = System.Environment.SystemDirectory
+        Dim systemDir As String = System.Environment.SystemDirectory
         ' SystemDirectory ends in "\System32" (9 characters), so "C:\Windows\System32" becomes
         ' "C:\Windows".
-        My.Forms.MainForm.SysFileList.Path = temp.Remove(temp.Length - 9, 9)
+        My.Forms.MainForm.SysFileList.Path = systemDir.Remove(systemDir.Length - 9, 9)
         ProgressBar.Maximum = My.Forms.MainForm.SysFileList.Items.Count
 
         For i As Integer = 0 To My.Forms.MainForm.SysFileList.Items.Count - 1
@@ -27,7 +27,7 @@ Public Class Progress
             ' Do nothing.
         End Try
 
-        My.Forms.MainForm.SysFileList.Path = temp
+        My.Forms.MainForm.SysFileList.Path = systemDir
 
         ' Restart at zero. Left at the first pass's count, the increments below would pass Maximum
         ' and throw.
